@@ -94,6 +94,21 @@ Public Class LevelEditControl
     End Sub
 
     ''' <summary>
+    ''' Sets the clicked cell to CurTile. For example, at Zoom 2 a 48-pixel cell covers 96 pixels, so
+    ''' a click at (100, 200) paints cell (1, 2).
+    ''' </summary>
+    Private Sub LevelEditControl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Me.Level Is Nothing Then Return
+
+        Dim x As Integer = CInt(Math.Floor(e.X / (Me.Level.CellWidth * Zoom)))
+        Dim y As Integer = CInt(Math.Floor(e.Y / (Me.Level.CellHeight * Zoom)))
+        If x >= 0 AndAlso y >= 0 AndAlso x < Me.Level.Width AndAlso y < Me.Level.Height Then
+            Me.Level.Cells(x, y).TileNum = CurTile
+            Me.Invalidate()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The base is not called, so the MouseDown event is never raised. Clicks arrive through
     ''' MouseClick.
     ''' </summary>
