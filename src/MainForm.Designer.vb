@@ -22,10 +22,57 @@ Partial Class MainForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.MainMenu = New System.Windows.Forms.MenuStrip
+        Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.NewMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SaveAsMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DataFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EditorPanel = New System.Windows.Forms.Panel
         Me.LevelEditor = New DoulberEditor.LevelEditControl
+        Me.MainMenu.SuspendLayout()
         Me.EditorPanel.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'MainMenu
+        '
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu})
+        Me.MainMenu.Name = "MainMenu"
+        '
+        'FileMenu
+        '
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewMenuItem, Me.OpenMenuItem, Me.SaveMenuItem, Me.SaveAsMenuItem, Me.DataFolderMenuItem})
+        Me.FileMenu.Name = "FileMenu"
+        Me.FileMenu.Text = "&File"
+        '
+        'NewMenuItem
+        '
+        Me.NewMenuItem.Name = "NewMenuItem"
+        Me.NewMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewMenuItem.Text = "&New"
+        '
+        'OpenMenuItem
+        '
+        Me.OpenMenuItem.Name = "OpenMenuItem"
+        Me.OpenMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.OpenMenuItem.Text = "&Open..."
+        '
+        'SaveMenuItem
+        '
+        Me.SaveMenuItem.Name = "SaveMenuItem"
+        Me.SaveMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.SaveMenuItem.Text = "&Save"
+        '
+        'SaveAsMenuItem
+        '
+        Me.SaveAsMenuItem.Name = "SaveAsMenuItem"
+        Me.SaveAsMenuItem.Text = "Save &As..."
+        '
+        'DataFolderMenuItem
+        '
+        Me.DataFolderMenuItem.Name = "DataFolderMenuItem"
+        Me.DataFolderMenuItem.Text = "&Data Folder..."
         '
         'EditorPanel
         '
@@ -45,13 +92,24 @@ Partial Class MainForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1000, 700)
         Me.Controls.Add(Me.EditorPanel)
+        Me.Controls.Add(Me.MainMenu)
+        Me.MainMenuStrip = Me.MainMenu
         Me.Name = "MainForm"
         Me.Text = "DoulberEditor"
+        Me.MainMenu.ResumeLayout(False)
+        Me.MainMenu.PerformLayout()
         Me.EditorPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditorPanel As System.Windows.Forms.Panel
     Friend WithEvents LevelEditor As DoulberEditor.LevelEditControl
 

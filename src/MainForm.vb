@@ -1,7 +1,11 @@
 ''' <summary>
-''' The main window: CurLevel in a scrolling LevelEditControl.
+''' The main window: CurLevel in a scrolling LevelEditControl, with the level files and the
+''' game's data folder in the File menu.
 ''' </summary>
 Public Class MainForm
+
+    'The file CurLevel was opened from or last saved to; Nothing for a new level.
+    Private LevelFile As String
 
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         LoadSettings()
@@ -9,11 +13,73 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Makes level the current one and hands it to the editor, which resizes.
+    ''' Makes level the current one and hands it to the editor, which resizes, then loads its
+    ''' tileset.
     ''' </summary>
     Private Sub ShowLevel(ByVal level As Level)
         CurLevel = level
         LevelEditor.Level = level
+        LoadTileSet()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the theme bitmap from the data folder. Without that file there is no tileset and the
+    ''' editor draws the grid alone.
+    ''' </summary>
+    Private Sub LoadTileSet()
+        Dim file As String = IO.Path.Combine(If(DataDir, ""), CurLevel.Theme)
+        If DataDir <> "" AndAlso IO.File.Exists(file) Then
+            LevelEditor.TileSet = LoadBitmapWithoutLock(file)
+        Else
+            LevelEditor.TileSet = Nothing
+        End If
+        LevelEditor.Invalidate()
+    End Sub
+
+    Private Sub NewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewMenuItem.Click
+        LevelFile = Nothing
+        ShowLevel(New Level)
+    End Sub
+
+    Private Sub OpenMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
+        Using dlg As New OpenFileDialog
+            dlg.InitialDirectory = DataDir
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+            ' A file that is not a level throws before the current level is replaced.
+            Try
+                ShowLevel(New Level(dlg.FileName))
+                LevelFile = dlg.FileName
+            Catch ex As Exception
+                MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        End Using
+    End Sub
+
+    Private Sub SaveMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
+        If LevelFile Is Nothing Then
+            SaveAsMenuItem.PerformClick()
+        Else
+            CurLevel.Save(LevelFile)
+        End If
+    End Sub
+
+    Private Sub SaveAsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenuItem.Click
+        Using dlg As New SaveFileDialog
+            dlg.InitialDirectory = DataDir
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+            LevelFile = dlg.FileName
+            CurLevel.Save(LevelFile)
+        End Using
+    End Sub
+
+    Private Sub DataFolderMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataFolderMenuItem.Click
+        Using dlg As New FolderBrowserDialog
+            dlg.SelectedPath = DataDir
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Return
+            DataDir = dlg.SelectedPath
+            SaveSettings()
+            LoadTileSet()
+        End Using
     End Sub
 
 End Class

@@ -45,4 +45,25 @@ Public Class LevelTests
         Assert.Equal("Bad file format.", Assert.Throws(Of Exception)(Function() New DoulberEditor.Level(file)).Message)
     End Sub
 
+    <Fact>
+    Public Sub ReadFixedZStringStopsAtZeroAndSkipsTheField()
+        Using r As New BinaryReader(New MemoryStream(New Byte() {52, 48, 0, 57, 33}))
+            Assert.Equal("40", DoulberEditor.ReadFixedZString(r, 3))
+            Assert.Equal(3, r.BaseStream.Position)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SettingsKeepTheDataFolderAndALaterLineWins()
+        DoulberEditor.DataDir = "/games/one"
+        DoulberEditor.SaveSettings()
+        DoulberEditor.DataDir = Nothing
+        DoulberEditor.LoadSettings()
+        Assert.Equal("/games/one", DoulberEditor.DataDir)
+
+        IO.File.WriteAllLines(DoulberEditor.SettingsFileName, {"datadir=/a", "other=1", "datadir=/b"})
+        DoulberEditor.LoadSettings()
+        Assert.Equal("/b", DoulberEditor.DataDir)
+    End Sub
+
 End Class
