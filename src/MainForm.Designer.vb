@@ -29,15 +29,27 @@ Partial Class MainForm
         Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SaveAsMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DataFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.ShowGridMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Tools = New System.Windows.Forms.ToolStrip
+        Me.ZoomButton = New System.Windows.Forms.ToolStripDropDownButton
+        Me.Zoom50MenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Zoom100MenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Zoom200MenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.PalettePanel = New System.Windows.Forms.Panel
+        Me.Palette = New System.Windows.Forms.PictureBox
         Me.EditorPanel = New System.Windows.Forms.Panel
         Me.LevelEditor = New DoulberEditor.LevelEditControl
         Me.MainMenu.SuspendLayout()
+        Me.Tools.SuspendLayout()
+        Me.PalettePanel.SuspendLayout()
+        CType(Me.Palette, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.EditorPanel.SuspendLayout()
         Me.SuspendLayout()
         '
         'MainMenu
         '
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.ViewMenu})
         Me.MainMenu.Name = "MainMenu"
         '
         'FileMenu
@@ -74,6 +86,61 @@ Partial Class MainForm
         Me.DataFolderMenuItem.Name = "DataFolderMenuItem"
         Me.DataFolderMenuItem.Text = "&Data Folder..."
         '
+        'ViewMenu
+        '
+        Me.ViewMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowGridMenuItem})
+        Me.ViewMenu.Name = "ViewMenu"
+        Me.ViewMenu.Text = "&View"
+        '
+        'ShowGridMenuItem
+        '
+        Me.ShowGridMenuItem.Checked = True
+        Me.ShowGridMenuItem.CheckOnClick = True
+        Me.ShowGridMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ShowGridMenuItem.Name = "ShowGridMenuItem"
+        Me.ShowGridMenuItem.Text = "&Grid"
+        '
+        'Tools
+        '
+        Me.Tools.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomButton})
+        Me.Tools.Name = "Tools"
+        '
+        'ZoomButton
+        '
+        Me.ZoomButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Zoom50MenuItem, Me.Zoom100MenuItem, Me.Zoom200MenuItem})
+        Me.ZoomButton.Image = Global.DoulberEditor.My.Resources.Resources.magnifier
+        Me.ZoomButton.Name = "ZoomButton"
+        Me.ZoomButton.Text = "100%"
+        '
+        'Zoom50MenuItem
+        '
+        Me.Zoom50MenuItem.Name = "Zoom50MenuItem"
+        Me.Zoom50MenuItem.Text = "50%"
+        '
+        'Zoom100MenuItem
+        '
+        Me.Zoom100MenuItem.Name = "Zoom100MenuItem"
+        Me.Zoom100MenuItem.Text = "100%"
+        '
+        'Zoom200MenuItem
+        '
+        Me.Zoom200MenuItem.Name = "Zoom200MenuItem"
+        Me.Zoom200MenuItem.Text = "200%"
+        '
+        'PalettePanel
+        '
+        Me.PalettePanel.AutoScroll = True
+        Me.PalettePanel.Controls.Add(Me.Palette)
+        Me.PalettePanel.Dock = System.Windows.Forms.DockStyle.Left
+        Me.PalettePanel.Name = "PalettePanel"
+        Me.PalettePanel.Width = 400
+        '
+        'Palette
+        '
+        Me.Palette.Location = New System.Drawing.Point(0, 0)
+        Me.Palette.Name = "Palette"
+        Me.Palette.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        '
         'EditorPanel
         '
         Me.EditorPanel.AutoScroll = True
@@ -92,12 +159,19 @@ Partial Class MainForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1000, 700)
         Me.Controls.Add(Me.EditorPanel)
+        Me.Controls.Add(Me.PalettePanel)
+        Me.Controls.Add(Me.Tools)
         Me.Controls.Add(Me.MainMenu)
         Me.MainMenuStrip = Me.MainMenu
         Me.Name = "MainForm"
         Me.Text = "DoulberEditor"
         Me.MainMenu.ResumeLayout(False)
         Me.MainMenu.PerformLayout()
+        Me.Tools.ResumeLayout(False)
+        Me.Tools.PerformLayout()
+        CType(Me.Palette, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PalettePanel.ResumeLayout(False)
+        Me.PalettePanel.PerformLayout()
         Me.EditorPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -110,6 +184,15 @@ Partial Class MainForm
     Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveAsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DataFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowGridMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Tools As System.Windows.Forms.ToolStrip
+    Friend WithEvents ZoomButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents Zoom50MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Zoom100MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Zoom200MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PalettePanel As System.Windows.Forms.Panel
+    Friend WithEvents Palette As System.Windows.Forms.PictureBox
     Friend WithEvents EditorPanel As System.Windows.Forms.Panel
     Friend WithEvents LevelEditor As DoulberEditor.LevelEditControl
 

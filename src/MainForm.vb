@@ -1,6 +1,6 @@
 ''' <summary>
-''' The main window: CurLevel in a scrolling LevelEditControl, with the level files and the
-''' game's data folder in the File menu.
+''' The main window: CurLevel in a scrolling LevelEditControl beside a palette of its tileset, with
+''' the level files and the game's data folder in the File menu.
 ''' </summary>
 Public Class MainForm
 
@@ -33,6 +33,7 @@ Public Class MainForm
         Else
             LevelEditor.TileSet = Nothing
         End If
+        Palette.Image = LevelEditor.TileSet
         LevelEditor.Invalidate()
     End Sub
 
@@ -80,6 +81,30 @@ Public Class MainForm
             SaveSettings()
             LoadTileSet()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Picks the clicked tile of the palette: row * TileSetWidth + column, in cells of the level's
+    ''' size. For example, (100, 50) is tile 18 with 48-pixel cells and tile 23 with 32-pixel ones.
+    ''' </summary>
+    Private Sub Palette_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Palette.MouseClick
+        Dim column As Integer = e.X \ CurLevel.CellWidth
+        Dim tile As Integer = (e.Y \ CurLevel.CellHeight) * CurLevel.TileSetWidth + column
+        ' The editor draws tiles 160 and up as tile 0: the game's engine has 160.
+        If column < CurLevel.TileSetWidth AndAlso tile < 160 Then LevelEditor.CurTile = CByte(tile)
+    End Sub
+
+    Private Sub ZoomMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Zoom50MenuItem.Click, Zoom100MenuItem.Click, Zoom200MenuItem.Click
+        ' The item's text is the zoom in percent. Zoom does not resize the editor by itself.
+        ZoomButton.Text = sender.Text
+        LevelEditor.Zoom = CSng(Val(sender.Text) / 100)
+        LevelEditor.UpdateSize()
+        LevelEditor.Invalidate()
+    End Sub
+
+    Private Sub ShowGridMenuItem_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowGridMenuItem.CheckedChanged
+        LevelEditor.ShowGrid = ShowGridMenuItem.Checked
+        LevelEditor.Invalidate()
     End Sub
 
 End Class

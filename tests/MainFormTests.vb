@@ -35,4 +35,50 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AClickPaintsTheCellUnderItAtAnyZoom()
+        Using form As New DoulberEditor.MainForm
+            form.Show()
+            form.Zoom200MenuItem.PerformClick()
+            Assert.Equal(50 * 48 * 2, form.LevelEditor.Width)
+            form.LevelEditor.CurTile = 7
+            ' At 200% a 48-pixel cell covers 96 pixels: (100, 200) is cell (1, 2).
+            Click(form.LevelEditor, 100, 200)
+            Assert.Equal(7, DoulberEditor.CurLevel.Cells(1, 2).TileNum)
+            Assert.Equal(0, DoulberEditor.CurLevel.Cells(2, 4).TileNum)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APaletteClickPicksRowTimesTilesPerRowPlusColumn()
+        Using form As New DoulberEditor.MainForm
+            form.Show()
+            Click(form.Palette, 100, 50)
+            Assert.Equal(18, form.LevelEditor.CurTile)
+
+            DoulberEditor.CurLevel.CellWidth = 32
+            DoulberEditor.CurLevel.CellHeight = 32
+            Click(form.Palette, 100, 50)
+            Assert.Equal(23, form.LevelEditor.CurTile)
+
+            ' Row 8, column 0 is tile 160, which the game does not have.
+            Click(form.Palette, 0, 8 * 32)
+            Assert.Equal(23, form.LevelEditor.CurTile)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheGridItemTurnsTheGridOff()
+        Using form As New DoulberEditor.MainForm
+            form.Show()
+            form.ShowGridMenuItem.PerformClick()
+            Assert.False(form.LevelEditor.ShowGrid)
+        End Using
+    End Sub
+
+    Private Shared Sub Click(ByVal control As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim onMouseClick = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        onMouseClick.Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
 End Class
