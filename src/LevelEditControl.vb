@@ -77,6 +77,9 @@ Public Class LevelEditControl
                     e.Graphics.DrawImage(TileSet, r_dest, r_src, GraphicsUnit.Pixel)
                 Next
             Next
+        Else
+            ' Nothing covers the unerased background, so clear it for the grid to show.
+            e.Graphics.Clear(Me.BackColor)
         End If
 
         'Draw the grid
