@@ -31,6 +31,10 @@ Partial Class MainForm
         Me.DataFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ViewMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ShowGridMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.LevelMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.PropertiesMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Tools = New System.Windows.Forms.ToolStrip
         Me.ZoomButton = New System.Windows.Forms.ToolStripDropDownButton
         Me.Zoom50MenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -49,7 +53,7 @@ Partial Class MainForm
         '
         'MainMenu
         '
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.ViewMenu})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.ViewMenu, Me.LevelMenu, Me.HelpMenu})
         Me.MainMenu.Name = "MainMenu"
         '
         'FileMenu
@@ -99,6 +103,28 @@ Partial Class MainForm
         Me.ShowGridMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
         Me.ShowGridMenuItem.Name = "ShowGridMenuItem"
         Me.ShowGridMenuItem.Text = "&Grid"
+        '
+        'LevelMenu
+        '
+        Me.LevelMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PropertiesMenuItem})
+        Me.LevelMenu.Name = "LevelMenu"
+        Me.LevelMenu.Text = "&Level"
+        '
+        'PropertiesMenuItem
+        '
+        Me.PropertiesMenuItem.Name = "PropertiesMenuItem"
+        Me.PropertiesMenuItem.Text = "&Properties..."
+        '
+        'HelpMenu
+        '
+        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AboutMenuItem})
+        Me.HelpMenu.Name = "HelpMenu"
+        Me.HelpMenu.Text = "&Help"
+        '
+        'AboutMenuItem
+        '
+        Me.AboutMenuItem.Name = "AboutMenuItem"
+        Me.AboutMenuItem.Text = "&About..."
         '
         'Tools
         '
@@ -186,6 +212,10 @@ Partial Class MainForm
     Friend WithEvents DataFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ShowGridMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LevelMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PropertiesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Tools As System.Windows.Forms.ToolStrip
     Friend WithEvents ZoomButton As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents Zoom50MenuItem As System.Windows.Forms.ToolStripMenuItem

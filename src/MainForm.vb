@@ -107,4 +107,15 @@ Public Class MainForm
         LevelEditor.Invalidate()
     End Sub
 
+    Private Sub PropertiesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PropertiesMenuItem.Click
+        Using dlg As New LevelPropertiesForm(CurLevel)
+            ' Handing the level over again resizes the editor and reloads the tileset.
+            If dlg.ShowDialog(Me) = DialogResult.OK Then ShowLevel(CurLevel)
+        End Using
+    End Sub
+
+    Private Sub AboutMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
+        MessageBox.Show(Me, My.Resources.AboutText, "About")
+    End Sub
+
 End Class

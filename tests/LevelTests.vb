@@ -66,4 +66,16 @@ Public Class LevelTests
         Assert.Equal("/b", DoulberEditor.DataDir)
     End Sub
 
+    <Fact>
+    Public Sub RedimPreserve2DKeepsTheOverlapOnly()
+        Dim cells(2, 2) As Integer
+        cells(1, 2) = 5
+        cells(2, 0) = 6
+        DoulberEditor.RedimPreserve2D(cells, 2, 4)
+        Assert.Equal(2, cells.GetLength(0))
+        Assert.Equal(4, cells.GetLength(1))
+        Assert.Equal(5, cells(1, 2))
+        Assert.Equal(0, cells(1, 3))
+    End Sub
+
 End Class

@@ -76,6 +76,38 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ThePropertiesDialogAppliesOnOKOnly()
+        Dim level As New DoulberEditor.Level
+        level.Cells(3, 4).TileNum = 9
+        Using dlg As New DoulberEditor.LevelPropertiesForm(level)
+            dlg.Show()
+            dlg.TimeBox.Value = 250
+            dlg.CancelDialogButton.PerformClick()
+        End Using
+        Assert.Equal(400, level.Time)
+
+        Using dlg As New DoulberEditor.LevelPropertiesForm(level)
+            dlg.Show()
+            dlg.TimeBox.Value = 250
+            dlg.ThemeBox.Text = "ice.bmp"
+            dlg.WidthBox.Value = 60
+            dlg.HeightBox.Value = 40
+            dlg.OKButton.PerformClick()
+        End Using
+        Assert.Equal(250, level.Time)
+        Assert.Equal("ice.bmp", level.Theme)
+        Assert.Equal(60, level.Width)
+        Assert.Equal(40, level.Height)
+        Assert.Equal(9, level.Cells(3, 4).TileNum)
+    End Sub
+
+    <Fact>
+    Public Sub TheAboutTextAndTheMagnifierAreResources()
+        Assert.False(String.IsNullOrEmpty(DoulberEditor.My.Resources.AboutText))
+        Assert.NotNull(DoulberEditor.My.Resources.magnifier)
+    End Sub
+
     Private Shared Sub Click(ByVal control As Control, ByVal x As Integer, ByVal y As Integer)
         Dim onMouseClick = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         onMouseClick.Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
