@@ -27,7 +27,7 @@ Public Class LevelEditControl
     Public Sub UpdateSize()
         If Me.Level IsNot Nothing Then
             ' For example, 50 cells of 48 pixels at Zoom 1.5 give 3600 pixels.
-            Me.SetBounds(Me.Location.X, Me.Location.Y, CInt(Me.Level.Width * Me.Level.CellWidth * Zoom), CInt(Me.Level.Height * Me.Level.CellHeight * zoom))
+            Me.SetBounds(Me.Location.X, Me.Location.Y, CInt(Me.Level.Width * Me.Level.CellWidth * Zoom), CInt(Me.Level.Height * Me.Level.CellHeight * Zoom))
         Else
             Me.SetBounds(Me.Location.X, Me.Location.Y, 0, 0)
         End If
@@ -43,7 +43,7 @@ Public Class LevelEditControl
         ' Opaque skips erasing the background before Paint.
         Me.SetStyle(ControlStyles.Opaque, True)
         Me.SetStyle(ControlStyles.Selectable, False)
-        AddHandler Me.MouseClick, AddressOf LevelEditControl_MouseDown
+        AddHandler Me.MouseClick, AddressOf LevelEditControl_MouseClick
     End Sub
 
     Private Sub LevelEditControl_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -100,7 +100,7 @@ Public Class LevelEditControl
     ''' Sets the clicked cell to CurTile. For example, at Zoom 2 a 48-pixel cell covers 96 pixels, so
     ''' a click at (100, 200) paints cell (1, 2).
     ''' </summary>
-    Private Sub LevelEditControl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LevelEditControl_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Level Is Nothing Then Return
 
         Dim x As Integer = CInt(Math.Floor(e.X / (Me.Level.CellWidth * Zoom)))
