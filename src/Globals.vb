@@ -23,7 +23,7 @@ Module Globals
     ''' + length. For example, "40" then 0 in a 3-byte field gives "40".
     ''' </summary>
     Public Function ReadFixedZString(ByVal r As BinaryReader, ByVal length As Integer) As String
-        Dim sb As New System.Text.StringBuilder
+        Dim sb As New StringBuilder
         Dim startpos As Long
         startpos = r.BaseStream.Position
 

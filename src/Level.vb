@@ -48,7 +48,7 @@ Public Class Level
     End Sub
 
     Public Sub New(ByVal file As String)
-        Dim br As New BinaryReader(New System.IO.FileStream(file, FileMode.Open))
+        Dim br As New BinaryReader(New FileStream(file, FileMode.Open))
         Dim sig As String
         Dim version As Byte
         Dim w, h, x, y As Integer
@@ -119,7 +119,7 @@ Public Class Level
     ''' bytes in the gap.
     ''' </summary>
     Public Sub Save(ByVal file As String)
-        Using bw As New BinaryWriter(New System.IO.FileStream(file, FileMode.Create))
+        Using bw As New BinaryWriter(New FileStream(file, FileMode.Create))
 
             bw.Write(CByte(100))    'd
             bw.Write(CByte(112))    'p
